@@ -1327,7 +1327,8 @@ Public Class TemplateMassCalc1
     End Sub
 
     Private Sub rdbC12diethyl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbC12diethyl.CheckedChanged
-
+        Call ClearOutputText()
+        btnFindMass.Focus()
     End Sub
 
     Private Sub chkbxNtermEthyl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkbxNtermEthyl.CheckedChanged
@@ -1340,6 +1341,7 @@ Public Class TemplateMassCalc1
             rdbC12diethyl.Enabled = False
             rdbC13diethyl.Enabled = False
         End If
+        Call ClearOutputText()
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click

@@ -194,6 +194,8 @@ Public Class TemplateMassCalc1Tests
     <InlineData("chkPyroGlutamate")>
     <InlineData("chbUserDefinedMass")>
     <InlineData("Chb_Acetylation")>
+    <InlineData("chkbxNtermEthyl")>
+    <InlineData("rdbC13diethyl", "chkbxNtermEthyl")>
     <InlineData("txbAddMass", "chbUserDefinedMass")>
     <InlineData("txbUserResidue", "chbUserDefinedMass")>
     Public Sub AnyInputChangeClearsTheResults(ByVal input As String, Optional ByVal setup As String = "")
