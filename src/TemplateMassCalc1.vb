@@ -1031,7 +1031,7 @@ Public Class TemplateMassCalc1
 
             'check for K or R with isotopic labels and screen for N-15 checkbox
 
-            If YbaseSeqName = "K" Or YbaseSeqName = "R" And ckbN15.Checked = False Then
+            If (YbaseSeqName = "K" Or YbaseSeqName = "R") And ckbN15.Checked = False Then
                 If chbRandK.Checked = False Then
                     conMN = 14.0030740052
                 Else
@@ -1061,7 +1061,7 @@ Public Class TemplateMassCalc1
                 conMN = 15.0001088984
             End If
 
-            If ScreenN15Seq = "K" Or YbaseSeqName = "R" And ckbN15.Checked = False Then
+            If (ScreenN15Seq = "K" Or ScreenN15Seq = "R") And ckbN15.Checked = False Then
                 If chbRandK.Checked = False Then
                     conMN = 14.0030740052
                 Else

@@ -127,6 +127,20 @@ Public Class TemplateMassCalc1Tests
         Assert.Equal("703.3145", Ions()(2)(7))
     End Sub
 
+    ''' <summary>
+    ''' A c ion takes the nitrogen of the residue after its b prefix, a z ion loses that of the first
+    ''' residue of its y suffix: 15N for every residue under N-15, for K and R under their label.
+    ''' </summary>
+    <Theory>
+    <InlineData("GGKG", "ckbN15", "135.0679", "247.1208", "248.1281", "265.1569", "189.1023", "190.1096")>
+    <InlineData("GGRG", "chbRandK", "133.0738", "282.1441", "283.1514", "298.1861", "224.1256", "225.1329")>
+    Public Sub CAndZIonsTakeTheLabeledNitrogen(ByVal sequence As String, ByVal label As String, ByVal ParamArray rows23() As String)
+        Ctl(label).Checked = True
+        FindMass(sequence)
+        Dim table = Ions()
+        Assert.Equal(rows23, {table(2)(4), table(2)(10), table(2)(11), table(3)(4), table(3)(10), table(3)(11)})
+    End Sub
+
     <Fact>
     Public Sub DiethylFormsAreEnabledOnlyWhileDiethylationIsChecked()
         Assert.False(Ctl("rdbC12diethyl").Enabled Or Ctl("rdbC13diethyl").Enabled)
