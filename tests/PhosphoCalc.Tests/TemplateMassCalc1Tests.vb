@@ -60,6 +60,10 @@ Public Class TemplateMassCalc1Tests
         Return Shown("txbIons").Split({vbCrLf}, StringSplitOptions.None).Select(Function(row) row.Split(vbTab).Select(Function(cell) cell.Trim()).ToArray()).ToArray()
     End Function
 
+    Private Function AllResults() As String
+        Return Shown("txbMass") & Shown("txbmz1") & Shown("txbmz2") & Shown("txbmz3") & Shown("txbIons")
+    End Function
+
     Private Sub AssertMasses(ByVal ParamArray expected() As String)
         Assert.Equal(expected, {Shown("txbMass"), Shown("txbmz1"), Shown("txbmz2"), Shown("txbmz3")})
     End Sub
@@ -188,7 +192,7 @@ Public Class TemplateMassCalc1Tests
             Ctl(box).Text = "stale"
         Next
         Assert.Equal({caption}, Dialogs(Sub() Ctl("btnFindMass").PerformClick()))
-        Assert.Equal("", Shown("txbMass") & Shown("txbmz1") & Shown("txbmz2") & Shown("txbmz3") & Shown("txbIons"))
+        Assert.Equal("", AllResults())
     End Sub
 
     <Fact>
@@ -222,7 +226,7 @@ Public Class TemplateMassCalc1Tests
         Else
             Ctl(input).Checked = Not Ctl(input).Checked
         End If
-        Assert.Equal("", Shown("txbMass") & Shown("txbmz1") & Shown("txbmz2") & Shown("txbmz3") & Shown("txbIons"))
+        Assert.Equal("", AllResults())
     End Sub
 
     <Fact>
