@@ -863,7 +863,7 @@ Partial Class TemplateMassCalc1
         '
         Me.ToolStripTextBox2.Name = "ToolStripTextBox2"
         Me.ToolStripTextBox2.Size = New System.Drawing.Size(100, 21)
-        Me.ToolStripTextBox2.Text = "^   5,6,1,2,0,0,0,0"
+        Me.ToolStripTextBox2.Text = "^   5,5,1,2,0,0,0,0"
         '
         'O1219320000ToolStripMenuItem
         '

@@ -854,9 +854,9 @@ Public Class TemplateMassCalc1
                 returnValue.intSelenium += 0
                 returnValue.intSelenium78 += 0
                 returnValue.intSelenium80 += 0
-            Case "^"      'N-terminal Pyro-glutamate
+            Case "^"      'N-terminal Pyro-glutamate: Q less NH3
                 returnValue.intCarbon += 5
-                returnValue.intHydrogen += 6
+                returnValue.intHydrogen += 5
                 returnValue.intNitrogen += 1
                 returnValue.intOxygen += 2
                 returnValue.intSulfur += 0
@@ -1198,13 +1198,14 @@ Public Class TemplateMassCalc1
             strExtraSpace = ""
         End If
         ' FormatNumber rounds to 4 decimals and may insert group separators. The loop below keeps
-        ' only digits and ".", so "1,234.5678" becomes "1234.5678". A minus sign is dropped too.
+        ' only digits and the locale's decimal separator, so "1,234.5678" becomes "1234.5678" and
+        ' "1.234,5678" becomes "1234,5678". A minus sign is dropped too.
         strTestNum = FormatNumber(dblMass, 4)
         StrNum = strExtraSpace
         For i = 1 To Len(strTestNum)
             StrChar = Strings.Right(Strings.Left(strTestNum, i), 1)
             ' IsNumeric is applied to one character at a time, so only the single digits 0–9 pass.
-            If IsNumeric(StrChar) Or StrChar = "." Then StrNum = StrNum & StrChar
+            If IsNumeric(StrChar) Or StrChar = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator Then StrNum = StrNum & StrChar
         Next i
         GetNumber = StrNum
     End Function
@@ -1240,11 +1241,11 @@ Public Class TemplateMassCalc1
 
 
     ''' <summary>
-    ''' Any change here unchecks chbRandK. Its handler then unchecks this box if it was set, so the
-    ''' two label options cannot both stay checked.
+    ''' Checking this box unchecks chbRandK, so the two label options cannot both stay checked and
+    ''' the new choice is kept.
     ''' </summary>
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbN15.CheckedChanged
-        chbRandK.Checked = False
+        If ckbN15.Checked Then chbRandK.Checked = False
         Call ClearOutputText()
         btnFindMass.Focus()
 
@@ -1295,10 +1296,10 @@ Public Class TemplateMassCalc1
     End Sub
 
     ''' <summary>
-    ''' This mirrors the ckbN15 handler, and the two handlers clear each other in turn.
+    ''' This mirrors the ckbN15 handler: checking this box unchecks ckbN15.
     ''' </summary>
     Private Sub chbRandK_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbRandK.CheckedChanged
-        ckbN15.Checked = False
+        If chbRandK.Checked Then ckbN15.Checked = False
         Call ClearOutputText()
         btnFindMass.Focus()
     End Sub

@@ -108,7 +108,7 @@ Public Class TemplateMassCalc1Tests
     <InlineData("PEPTIDE", "806.3392", "ckbN15")>
     <InlineData("PEPTIDEK", "935.4691", "chbRandK")>
     <InlineData("PEPTIDEC", "959.3906", "ckbAlkCysteine")>
-    <InlineData("QPEPTIDE", "911.3998", "chkPyroGlutamate")>
+    <InlineData("QPEPTIDE", "910.3920", "chkPyroGlutamate")>
     <InlineData("PEPTIDEQ", "927.4185", "chkPyroGlutamate")>
     <InlineData("PEPTIDE", "841.3705", "Chb_Acetylation")>
     <InlineData("PEPTIDE", "855.4226", "chkbxNtermEthyl")>
@@ -119,6 +119,18 @@ Public Class TemplateMassCalc1Tests
         Next
         Assert.Empty(FindMass(sequence))
         Assert.Equal(expected, Shown("txbMass"))
+    End Sub
+
+    <Fact>
+    Public Sub MassesTakeTheDecimalSeparatorOfTheLocaleAndNoGroupSeparator()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            FindMass("PEPTIDEPEPTIDE")
+            Assert.Equal("1580,7094", Shown("txbMass"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     <Fact>
