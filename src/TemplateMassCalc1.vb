@@ -37,7 +37,7 @@ Public Class TemplateMassCalc1
     ''' Average mass is selected at start, so the ion table stays disabled until the monoisotopic
     ''' option is chosen.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TemplateMassCalc1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Initial settings
         RdbAverageMass.Checked = True
         ToolStripStatusLabel2.Text = Now    'most recent time tabulation
@@ -50,7 +50,7 @@ Public Class TemplateMassCalc1
     ''' when the option is on, substitute modified codes, then compute. Each failed check clears the
     ''' outputs before returning.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindMass.Click
+    Private Sub btnFindMass_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindMass.Click
         Dim i As Integer = 0
         txtModSeq = ""
 
@@ -441,7 +441,7 @@ Public Class TemplateMassCalc1
             If ResBase = "B" Then
                 ' Each B adds the user mass once, so a sequence or fragment with k B codes adds it
                 ' k times. The mass is converted with CDbl here, which depends on the IsNumeric
-                ' check in Button1_Click.
+                ' check in btnFindMass_Click.
                 dblUserMass += CDbl(txbAddMass.Text)
                 ' The B is then weighed as the base residue typed by the user. A blank,
                 ' multi-letter or unknown entry matches no case in GetFormula, so only the user
@@ -924,8 +924,8 @@ Public Class TemplateMassCalc1
     End Function
     ''' <summary>
     ''' Builds the tab-separated product-ion table as one string, with one row per residue position.
-    ''' All constants are monoisotopic, which is why Button1_Click only calls this in monoisotopic
-    ''' mode.
+    ''' All constants are monoisotopic, which is why btnFindMass_Click only calls this in
+    ''' monoisotopic mode.
     ''' </summary>
     Private Function GetIons(ByVal txtIonSeq As String) As String
 
@@ -997,8 +997,8 @@ Public Class TemplateMassCalc1
             'Compute N-terminal ethylation if the checkbox is set
             If chkbxNtermEthyl.Checked = True Then
                 If rdbC12diethyl.Checked = True Then
-                    ' This is the same diethyl mass that Button1_Click adds to the whole peptide.
-                    ' It is added to every b-ion base.
+                    ' This is the same diethyl mass that btnFindMass_Click adds to the whole
+                    ' peptide. It is added to every b-ion base.
                     dblNtermEthyl = 56.0626002568  'Diethylation of N-terminus breakdown   C-12 vs C-13 isotopes
                 Else
                     dblNtermEthyl = 60.0760196080  'Diethylation of N-terminus breakdown   C-12 vs C-13 isotopes
@@ -1244,24 +1244,24 @@ Public Class TemplateMassCalc1
     ''' Checking this box unchecks chbRandK, so the two label options cannot both stay checked and
     ''' the new choice is kept.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbN15.CheckedChanged
+    Private Sub ckbN15_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbN15.CheckedChanged
         If ckbN15.Checked Then chbRandK.Checked = False
         Call ClearOutputText()
         btnFindMass.Focus()
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAlkCysteine.CheckedChanged
+    Private Sub ckbAlkCysteine_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ckbAlkCysteine.CheckedChanged
         Call ClearOutputText()
         btnFindMass.Focus()
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPyroGlutamate.CheckedChanged
+    Private Sub chkPyroGlutamate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPyroGlutamate.CheckedChanged
         Call ClearOutputText()
         btnFindMass.Focus()
     End Sub
 
-    Private Sub chbUser_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbUserDefinedMass.CheckedChanged
+    Private Sub chbUserDefinedMass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbUserDefinedMass.CheckedChanged
 
         ' The base residue is cleared each time the option is switched on, so a stale base cannot
         ' carry over into the next B calculation.
@@ -1286,7 +1286,7 @@ Public Class TemplateMassCalc1
         Call ClearOutputText()
         'This subroutine and txbUserResidue_textchanged only serve to 
         'clear fields when contents of the box are changed(text changed)
-        'Check for numeric entry occurs in Button1_Click
+        'Check for numeric entry occurs in btnFindMass_Click
     End Sub
 
     Private Sub txbUserResidue_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbUserResidue.TextChanged
@@ -1307,17 +1307,17 @@ Public Class TemplateMassCalc1
     ''' <summary>
     ''' Editing the sequence clears outputs and restamps the status time.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbSequence.TextChanged
+    Private Sub txbSequence_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txbSequence.TextChanged
         Call ClearOutputText()
         ToolStripStatusLabel2.Text = Now
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbMonoisotopicMass.CheckedChanged
+    Private Sub RdbMonoisotopicMass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbMonoisotopicMass.CheckedChanged
         Call ClearOutputText()
         btnFindMass.Focus()
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbAverageMass.CheckedChanged
+    Private Sub RdbAverageMass_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdbAverageMass.CheckedChanged
         Call ClearOutputText()
         btnFindMass.Focus()
     End Sub
