@@ -417,16 +417,16 @@ Public Class TemplateMassCalc1
         Dim i As Integer = 0 'Sequence index 
         Dim dblMass As Double = 0     'sequence mass
         ' This is the 13C mass applied to intRKcarbon. It is the same in both mass modes.
-        Dim conMH1 As Double = 13.0033548378 ' 13-C isotope for K and R
+        Dim conMC13 As Double = 13.0033548378 ' 13-C isotope for K and R
         Dim dblUserMass As Double = 0 ' add user defined mass for B residues
-        Dim conMH2 As Double = 0      ' Hydrogen mass
+        Dim conMH As Double = 0       ' Hydrogen mass
         Dim ResBase As String = ""      ' variable to  hold residue names or codes
-        Dim conMN14 As Double = 0    '      Nitrogen mass
+        Dim conMN As Double = 0       ' Nitrogen mass
         ' This is the 15N mass applied to intRKnitrogen. It is the same in both mass modes.
         Dim conMN15 As Double = 15.0001088984   '  ###  Nitrogen 15 isotopic label
 
         Dim conMC As Double = 0       'Carbon mass
-        Dim conMH3 As Double = 0      'Mass of water
+        Dim conMH2O As Double = 0     'Mass of water
         Dim conMO As Double = 0
         Dim conMS As Double = 0
         Dim conMSe1 As Double = 0
@@ -479,7 +479,7 @@ Public Class TemplateMassCalc1
         'Assign average masses
         If RdbAverageMass.Checked = True Then
             conMC = 12.0107
-            conMH2 = 1.00794
+            conMH = 1.00794
             conMO = 15.9994
             conMS = 32.065
             conMSe1 = 78.96
@@ -490,15 +490,15 @@ Public Class TemplateMassCalc1
             If ckbN15.Checked = False Then
                 ' With ckbN15 set, every nitrogen is weighed as 15N, in both average and
                 ' monoisotopic mode.
-                conMN14 = 14.0067
+                conMN = 14.0067
             Else
-                conMN14 = 15.0001088984
+                conMN = 15.0001088984
             End If
         Else
             'Assign monoisotopic masses
             RdbMonoisotopicMass.Checked = True
             conMC = 12.0
-            conMH2 = 1.0078250321
+            conMH = 1.0078250321
             conMO = 15.99491462210
             conMS = 31.972070690
             conMSe80 = 79.9165218
@@ -509,21 +509,21 @@ Public Class TemplateMassCalc1
             conMP31 = 30.97376151
             'Check for N-15 labeled backbone
             If ckbN15.Checked = False Then
-                conMN14 = 14.0030740052
+                conMN = 14.0030740052
             Else
-                conMN14 = 15.0001088984
+                conMN = 15.0001088984
             End If
         End If
 
-        conMH3 = conMH2 * 2 + conMO * 1    'Add water to final mass
+        conMH2O = conMH * 2 + conMO * 1    'Add water to final mass
 
-        ' GetFormula holds residue formulas with the water already removed, so one water (conMH3)
+        ' GetFormula holds residue formulas with the water already removed, so one water (conMH2O)
         ' is added once for the whole chain. Example for "G" in monoisotopic mode: 2×12 +
         ' 3×1.0078250321 + 14.0030740052 + 15.9949146221 = 57.0214637236, plus water
         ' 18.0105646863, gives 75.0320284099.
-        dblMass = conMC * structFormula.intCarbon + conMH2 * structFormula.intHydrogen + conMN14 * structFormula.intNitrogen + conMO * structFormula.intOxygen + _
+        dblMass = conMC * structFormula.intCarbon + conMH * structFormula.intHydrogen + conMN * structFormula.intNitrogen + conMO * structFormula.intOxygen + _
                   conMS * structFormula.intSulfur + conMSe1 * structFormula.intSelenium + conMSe78 * structFormula.intSelenium78 + conMSe80 * structFormula.intSelenium80 + _
-                  conMH3 + dblUserMass + conMH1 * structFormula.intRKcarbon + _
+                  conMH2O + dblUserMass + conMC13 * structFormula.intRKcarbon + _
                   conMN15 * structFormula.intRKnitrogen + _
                   conMP31 * structFormula.intPhosphorus
 
@@ -931,8 +931,8 @@ Public Class TemplateMassCalc1
 
         Dim dblBicMS As Double = 0          ' b 1+ monoisotopic mass
         Dim dblBMS As Double = 0            ' b ion base mass
-        Dim dblMS2 As Double = 0            ' monoisotopic mass of b 2+ ion
-        Dim dblMS3 As Double = 0            ' monoisotopic mass of b 3+ ion
+        Dim dblBS2 As Double = 0            ' monoisotopic mass of b 2+ ion
+        Dim dblBS3 As Double = 0            ' monoisotopic mass of b 3+ ion
         Dim dblCS1 As Double = 0            ' monoisotopic mass of c 1+ ion
         Dim dblCS2 As Double = 0            ' monoisotopic mass of c 2+ ion
         Dim dblCS3 As Double = 0            ' monoisotopic mass of c 3+ ion
@@ -953,11 +953,11 @@ Public Class TemplateMassCalc1
         Dim conMO As Double = 15.9949146221 'Mass of O-16
         Dim BaseIonSeq As String = ""       'Sequence of b ions
         Dim YIonSeq As String = ""          'Sequence of y and z ions
-        Dim BaseSeqName As String = ""      'Table of product ions
-        Dim YbaseSeqName As String = ""     'The n+1 residue after the b ion
+        Dim IonTable As String = ""         'Table of product ions
+        Dim NextResidue As String = ""      'The n+1 residue after the b ion
         Dim ScreenN15Seq As String = ""     'string used to screen for N-15 or C-13 labeled residues in K and R
-        Dim StrBthoven As String = ""       'N-terminal b-ion residue
-        Dim strYthaven As String = ""       'N-terminal y-ion residue
+        Dim strBIndexSpace As String = ""   'Leading space for a one-digit b index
+        Dim strYIndexSpace As String = ""   'Leading space for a one-digit y index
         Dim dblNtermEthyl As Double = 0     'If N-terminal diethylation desired, add second ethyl at 56/60 amu (12 vs 13 C)
 
 
@@ -974,7 +974,7 @@ Public Class TemplateMassCalc1
         dblWaterMS = conMH * 2 + conMO * 1
 
         'create column heading on first line of sequence output
-        BaseSeqName = "b-ion" & vbTab & "  b(1+)   " & vbTab & "  b(2+)   " & vbTab & "  b(3+)   " & vbTab & "  c(1+)   " & vbTab & "b seq" & GetSpaces(5, Len(SanitizeSequence(txbSequence.Text))) & vbTab & "y-ion" & vbTab & "  y(1+)   " & vbTab & "  y(2+)   " & vbTab & "  y(3+)   " & vbTab & "  z-CID " & vbTab & "  z-ETD " & vbTab & "y seq   " & vbCrLf 'Setup in columns
+        IonTable = "b-ion" & vbTab & "  b(1+)   " & vbTab & "  b(2+)   " & vbTab & "  b(3+)   " & vbTab & "  c(1+)   " & vbTab & "b seq" & GetSpaces(5, Len(SanitizeSequence(txbSequence.Text))) & vbTab & "y-ion" & vbTab & "  y(1+)   " & vbTab & "  y(2+)   " & vbTab & "  y(3+)   " & vbTab & "  z-CID " & vbTab & "  z-ETD " & vbTab & "y seq   " & vbCrLf 'Setup in columns
 
         ' Every row calls GetMass on a prefix and on a suffix, so the work grows with the square
         ' of the sequence length.
@@ -988,7 +988,7 @@ Public Class TemplateMassCalc1
             ' This is the residue just after the b prefix ("T" in the example above). On the last
             ' row Left returns the whole string, so it yields the final residue. It decides
             ' whether a c ion is listed.
-            YbaseSeqName = Strings.Right(Strings.Left(txtIonSeq, intLoop + 1), 1)         'Get the n+1 residue
+            NextResidue = Strings.Right(Strings.Left(txtIonSeq, intLoop + 1), 1)         'Get the n+1 residue
 
             ' This is the first residue of the y suffix ("P" in the example). When it is P the z
             ' columns are dashed.
@@ -1015,8 +1015,8 @@ Public Class TemplateMassCalc1
             ' dblBMS is the prefix mass minus water, plus any ethyl mass, so b(z+) = (dblBMS +
             ' z×proton)/z. The two constants are 2 and 3 times conProtonMass. Example for a "G"
             ' prefix: 57.0214637236 + 1.007276452191 = 58.0287401758 for b(1+).
-            dblMS2 = (dblBMS + 2.014552904382) / 2
-            dblMS3 = (dblBMS + 3.021829356573) / 3
+            dblBS2 = (dblBMS + 2.014552904382) / 2
+            dblBS3 = (dblBMS + 3.021829356573) / 3
 
             ' Acetyl = 0 keeps the N-terminal acetyl out of y ions. The ethyl mass is not added
             ' here either, since neither belongs to the C-terminal fragment.
@@ -1031,7 +1031,7 @@ Public Class TemplateMassCalc1
 
             'check for K or R with isotopic labels and screen for N-15 checkbox
 
-            If (YbaseSeqName = "K" Or YbaseSeqName = "R") And ckbN15.Checked = False Then
+            If (NextResidue = "K" Or NextResidue = "R") And ckbN15.Checked = False Then
                 If chbRandK.Checked = False Then
                     conMN = 14.0030740052
                 Else
@@ -1077,15 +1077,15 @@ Public Class TemplateMassCalc1
             ' Indexes below 10 get one leading space, so one- and two-digit row numbers line up in
             ' the fixed-width (Courier New) ion box.
             If intLoop < 10 Then
-                StrBthoven = " "
+                strBIndexSpace = " "
             Else
-                StrBthoven = ""
+                strBIndexSpace = ""
             End If
             ' The y index is n − intLoop + 1, so it is below 10 exactly when n − intLoop < 9.
             If Len(txtIonSeq) - intLoop < 9 Then
-                strYthaven = " "
+                strYIndexSpace = " "
             Else
-                strYthaven = ""
+                strYIndexSpace = ""
             End If
 
             ' The b1 row dashes every mass column, including y(n), because that y spans the whole
@@ -1093,31 +1093,31 @@ Public Class TemplateMassCalc1
             ' rows in between show b(intLoop) next to y(n − intLoop + 1).
             If intLoop = 1 Then
                 'insert the b1 ion row
-                BaseSeqName = BaseSeqName & StrBthoven & intLoop & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab &
-                GetSpaces(Len(SanitizeSequence(txbSequence.Text))) & vbTab & strYthaven & Len(txtIonSeq) & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbCrLf
+                IonTable = IonTable & strBIndexSpace & intLoop & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab &
+                GetSpaces(Len(SanitizeSequence(txbSequence.Text))) & vbTab & strYIndexSpace & Len(txtIonSeq) & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbCrLf
 
             ElseIf intLoop = Len(txtIonSeq) Then   ' construct the last sequence position before ending the list
-                BaseSeqName = BaseSeqName & StrBthoven & intLoop & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  "
+                IonTable = IonTable & strBIndexSpace & intLoop & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & "  -----  "
 
                 If ScreenN15Seq <> "P" Then
-                    BaseSeqName = BaseSeqName & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYthaven & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
+                    IonTable = IonTable & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYIndexSpace & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
                                vbTab & GetNumber(dblYS2) & vbTab & GetNumber(dblYS3) & vbTab & GetNumber(dblZpS1) & vbTab & GetNumber(dblZS1) & vbTab & YIonSeq & vbCrLf
                 Else
                     ' screen for P at the N-terminal position of the y ion
-                    BaseSeqName = BaseSeqName & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYthaven & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
+                    IonTable = IonTable & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYIndexSpace & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
                              vbTab & GetNumber(dblYS2) & vbTab & GetNumber(dblYS3) & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & YIonSeq & vbCrLf
                 End If
 
             Else
                 ' construct the bulk of the series to be displayed
 
-                If YbaseSeqName <> "P" Then
+                If NextResidue <> "P" Then
                     ' No c ion is listed for a cleavage N-terminal to proline, so the c column is
                     ' dashed when the next residue is P.
-                    BaseSeqName = BaseSeqName & StrBthoven & intLoop & vbTab & GetNumber(dblBicMS) & vbTab & GetNumber(dblMS2) & vbTab & GetNumber(dblMS3) & vbTab & GetNumber(dblCS1)
+                    IonTable = IonTable & strBIndexSpace & intLoop & vbTab & GetNumber(dblBicMS) & vbTab & GetNumber(dblBS2) & vbTab & GetNumber(dblBS3) & vbTab & GetNumber(dblCS1)
                 Else
                     ' to handle N+1 residue = P
-                    BaseSeqName = BaseSeqName & StrBthoven & intLoop & vbTab & GetNumber(dblBicMS) & vbTab & GetNumber(dblMS2) & vbTab & GetNumber(dblMS3) & vbTab & "  -----  "
+                    IonTable = IonTable & strBIndexSpace & intLoop & vbTab & GetNumber(dblBicMS) & vbTab & GetNumber(dblBS2) & vbTab & GetNumber(dblBS3) & vbTab & "  -----  "
                 End If
 
 
@@ -1125,10 +1125,10 @@ Public Class TemplateMassCalc1
                 ' The same proline rule applies to the z columns, keyed on the first residue of
                 ' the y suffix.
                 If ScreenN15Seq <> "P" Then
-                    BaseSeqName = BaseSeqName & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYthaven & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
+                    IonTable = IonTable & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYIndexSpace & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
                                vbTab & GetNumber(dblYS2) & vbTab & GetNumber(dblYS3) & vbTab & GetNumber(dblZpS1) & vbTab & GetNumber(dblZS1) & vbTab & YIonSeq & vbCrLf
                 Else
-                    BaseSeqName = BaseSeqName & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYthaven & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
+                    IonTable = IonTable & vbTab & BaseIonSeq & GetSpaces(intLoop, Len(txtIonSeq)) & vbTab & strYIndexSpace & Len(txtIonSeq) - intLoop + 1 & vbTab & GetNumber(dblYicMS) &
                                vbTab & GetNumber(dblYS2) & vbTab & GetNumber(dblYS3) & vbTab & "  -----  " & vbTab & "  -----  " & vbTab & YIonSeq & vbCrLf
                 End If
 
@@ -1137,7 +1137,7 @@ Public Class TemplateMassCalc1
 
         Next intLoop
 
-        Return BaseSeqName
+        Return IonTable
 
     End Function
     ''' <summary>
