@@ -1,9 +1,8 @@
 Public Class TemplateMassCalc1
     Dim TestChar As Char = ""
     Dim txtModSeq As String = ""
-    Dim dblUserMass As Double = 0
     Dim ProtMass As Double = 0
-    Dim txtResSeq As String = 0
+    Dim txtResSeq As String = ""
     Dim intBposition As Integer = 0
     ''' <summary>
     ''' m/z for charge z is (M + z × conProtonMass)/z. Example for G: (75.0320284099 +
@@ -123,10 +122,9 @@ Public Class TemplateMassCalc1
         End If
 
         txbMass.Text = GetNumber(ProtMass)
-        txbmz1.Text = GetNumber((ProtMass + conProtonMass) / 1)
-        ' The literal here equals conProtonMass.
-        txbmz2.Text = GetNumber((ProtMass + (2 * 1.007276452191)) / 2)
-        txbmz3.Text = GetNumber((ProtMass + (3 * 1.007276452191)) / 3)
+        txbmz1.Text = GetNumber(ProtMass + conProtonMass)
+        txbmz2.Text = GetNumber((ProtMass + 2 * conProtonMass) / 2)
+        txbmz3.Text = GetNumber((ProtMass + 3 * conProtonMass) / 3)
 
         ' GetMass reads the mass-mode radio button, so the ion table is only built when its
         ' GetMass calls use monoisotopic masses.
@@ -153,7 +151,6 @@ Public Class TemplateMassCalc1
         '##############  Initialize all variables to 0  #############
         ProtMass = 0
         txtModSeq = ""
-        dblUserMass = 0
 
     End Sub
 
@@ -492,7 +489,7 @@ Public Class TemplateMassCalc1
                 ' monoisotopic mode.
                 conMN = 14.0067
             Else
-                conMN = 15.0001088984
+                conMN = conMN15
             End If
         Else
             'Assign monoisotopic masses
@@ -511,11 +508,11 @@ Public Class TemplateMassCalc1
             If ckbN15.Checked = False Then
                 conMN = 14.0030740052
             Else
-                conMN = 15.0001088984
+                conMN = conMN15
             End If
         End If
 
-        conMH2O = conMH * 2 + conMO * 1    'Add water to final mass
+        conMH2O = conMH * 2 + conMO    'Add water to final mass
 
         ' GetFormula holds residue formulas with the water already removed, so one water (conMH2O)
         ' is added once for the whole chain. Example for "G" in monoisotopic mode: 2×12 +
@@ -943,8 +940,6 @@ Public Class TemplateMassCalc1
         Dim dblYS3 As Double = 0            ' monoisotopic mass of y 3+ ion
         Dim dblZS1 As Double = 0            ' monoisotopic mass of z-ETD ion
         Dim dblZpS1 As Double = 0           ' monoisotopic mass of z-CID ion
-        Dim dblZpS2 As Double = 0
-        Dim dblZpS3 As Double = 0
         Dim dblWaterMS As Double = 0        ' Monoisotopic mass of water
 
         Dim intLoop As Integer = 0          ' for loop counting
@@ -971,7 +966,7 @@ Public Class TemplateMassCalc1
 
         ' Monoisotopic water: 2 × 1.0078250321 + 15.9949146221 = 18.0105646863. It is subtracted
         ' from each GetMass result to get the bare fragment sums.
-        dblWaterMS = conMH * 2 + conMO * 1
+        dblWaterMS = conMH * 2 + conMO
 
         'create column heading on first line of sequence output
         IonTable = "b-ion" & vbTab & "  b(1+)   " & vbTab & "  b(2+)   " & vbTab & "  b(3+)   " & vbTab & "  c(1+)   " & vbTab & "b seq" & GetSpaces(5, Len(SanitizeSequence(txbSequence.Text))) & vbTab & "y-ion" & vbTab & "  y(1+)   " & vbTab & "  y(2+)   " & vbTab & "  y(3+)   " & vbTab & "  z-CID " & vbTab & "  z-ETD " & vbTab & "y seq   " & vbCrLf 'Setup in columns
@@ -1011,7 +1006,7 @@ Public Class TemplateMassCalc1
             dblBMS = GetMass(BaseIonSeq, 1) - dblWaterMS + dblNtermEthyl
 
             'Set b 1+, 2+ and 3+ molecular masses  
-            dblBicMS = (dblBMS + conProtonMass) / 1
+            dblBicMS = dblBMS + conProtonMass
             ' dblBMS is the prefix mass minus water, plus any ethyl mass, so b(z+) = (dblBMS +
             ' z×proton)/z. The two constants are 2 and 3 times conProtonMass. Example for a "G"
             ' prefix: 57.0214637236 + 1.007276452191 = 58.0287401758 for b(1+).
@@ -1023,7 +1018,7 @@ Public Class TemplateMassCalc1
             dblYMS = GetMass(YIonSeq, 0) - dblWaterMS  'get base residue mass for Y ion
 
             'Set y-series ions by their charge state 
-            dblYicMS = (dblYMS + 2 * conMH + conMO + conProtonMass) / 1
+            dblYicMS = dblYMS + 2 * conMH + conMO + conProtonMass
             ' Adding 2H + O puts back the water removed above, so y(z+) = (suffix mass with water
             ' + z×proton)/z.
             dblYS2 = (dblYMS + 2 * conMH + conMO + 2.014552904382) / 2
@@ -1048,7 +1043,7 @@ Public Class TemplateMassCalc1
             End If
 
             'c ion series
-            dblCS1 = (dblBMS + conMN + 3.0234750963 + conProtonMass) / 1
+            dblCS1 = dblBMS + conMN + 3.0234750963 + conProtonMass
             ' c ions add NH3 to the b base: one nitrogen (conMN, either 14N or 15N) plus
             ' 3.0234750963, which is 3 × 1.0078250321. Example for a "G" prefix: 57.0214637236 +
             ' 14.0030740052 + 3.0234750963 + 1.007276452191 = 75.0552892773 for c(1+).
@@ -1070,9 +1065,9 @@ Public Class TemplateMassCalc1
             End If
 
             'z ion series
-            dblZpS1 = (dblYMS - conMN - conMH + conMO + conMH + 0) / 1
+            dblZpS1 = dblYMS - conMN - conMH + conMO + conMH
             ' z-ETD is the z-CID value plus one proton.
-            dblZS1 = (dblYMS - conMN - conMH + conMO + conMH + 0 + conProtonMass) / 1
+            dblZS1 = dblYMS - conMN - conMH + conMO + conMH + conProtonMass
 
             ' Indexes below 10 get one leading space, so one- and two-digit row numbers line up in
             ' the fixed-width (Courier New) ion box.
