@@ -812,7 +812,7 @@ Public Class TemplateMassCalc1
                 returnValue.intSelenium78 += 0
                 returnValue.intSelenium80 += 1
 
-            Case "*"      'Carboxymathyl derivative of Selenocystinealina
+            Case "*"      'Carboxymethyl derivative of Selenocysteine
                 returnValue.intCarbon += 5
                 returnValue.intHydrogen += 7
                 returnValue.intNitrogen += 1
@@ -822,7 +822,7 @@ Public Class TemplateMassCalc1
                 returnValue.intSelenium78 += 0
                 returnValue.intSelenium80 += 0
 
-            Case "#"      'Carboxymathyl derivative of Se80-Selenocystinealina
+            Case "#"      'Carboxymethyl derivative of Se80-Selenocysteine
                 returnValue.intCarbon += 5
                 returnValue.intHydrogen += 7
                 returnValue.intNitrogen += 1
@@ -832,7 +832,7 @@ Public Class TemplateMassCalc1
                 returnValue.intSelenium78 += 0
                 returnValue.intSelenium80 += 1
 
-            Case "@"      'Carboxymathyl derivative of Se78-Selenocystinealina
+            Case "@"      'Carboxymethyl derivative of Se78-Selenocysteine
                 returnValue.intCarbon += 5
                 returnValue.intHydrogen += 7
                 returnValue.intNitrogen += 1
